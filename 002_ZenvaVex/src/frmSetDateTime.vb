@@ -118,7 +118,13 @@ Public Class frmSetDateTime
     End Sub
 
     Private Sub 目次CToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 目次CToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("http://manual.example/help/setDateTime_2_5/setDateTime_2_5.pdf")
+        Dim strManual As String = "http://manual.example/help/setDateTime_2_5/setDateTime_2_5.pdf"
+        ' Mono no longer hands an address to the desktop, so on Linux it goes to xdg-open.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", strManual)
+        Else
+            System.Diagnostics.Process.Start(strManual)
+        End If
     End Sub
 
     Private Sub cmdActive_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActive.Click
