@@ -28,12 +28,16 @@ Public Class frmSetDateTime
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim objRegistry As New edtRegistryD
         Dim strPath As String
+        Dim strDir As String
 
+        ' The folder is read before the drive is set, because the drive handler saves the drive
+        ' root as the folder.
+        strDir = objRegistry.gfnc_strRegistry("setDateTime", "Dir", False)
         strPath = objRegistry.gfnc_strRegistry("setDateTime", "Drive", False)
         If strPath = "" Then strPath = "C:\"
         Me.DriveListBox1.Drive = strPath
 
-        strPath = objRegistry.gfnc_strRegistry("setDateTime", "Dir", False)
+        strPath = strDir
         If strPath = "" Then strPath = "C:\"
         ' The folder is set after the drive because the drive handler resets the folder to the
         ' drive root.
@@ -61,6 +65,8 @@ Public Class frmSetDateTime
     End Function
 
     Private Sub 実行EToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 実行EToolStripMenuItem.Click
+        ' A menu takes no focus, so the time box is validated here before it is read.
+        If Not Me.ValidateChildren() Then Return
         Call msub_setDateTime()
     End Sub
 

@@ -180,6 +180,14 @@ Public Class FormTests
         Find(Of CheckBox)("chkAccessDateTime").Checked = True
         Dismiss(Sub() Menu("実行EToolStripMenuItem").PerformClick())
         Assert.Equal(#2/3/2001 4:05:06 AM#, File.GetLastAccessTime(Path.Combine(m_strDir, "b.txt")))
+
+        ' A bad time still in the box is refused by the menu too, and no file is touched.
+        Dim objTime As TextBox = Find(Of TextBox)("txtTime")
+        objTime.Focus()
+        objTime.Text = "25:99"
+        Find(Of DateTimePicker)("dtpDate").Value = #3/4/2002#
+        Assert.Contains("入力した時刻が不正です", Dismiss(Sub() Menu("実行EToolStripMenuItem").PerformClick()))
+        Assert.Equal(#2/3/2001 4:05:06 AM#, File.GetLastWriteTime(strA))
     End Sub
 
     <Fact>
