@@ -5,27 +5,25 @@ Public Class frmSetDateTime
 
     Private m_datSetDateTime As DateTime
 
-    Private Sub TextBox2_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTime.Validated
+    Private Sub txtTime_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTime.Validated
         If txtTime.Text.Trim = "" Then Return
         ' This runs only after Validating has accepted the text, so TimeValue can parse it. For
         ' example, "9:5" becomes "09:05:00".
         txtTime.Text = Format(TimeValue(txtTime.Text), "HH:mm:ss")
     End Sub
 
-    Private Sub TextBox2_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtTime.Validating
-        Dim strErrorMessage As String = ""
+    Private Sub txtTime_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtTime.Validating
         ' A blank time is let through without a warning.
         If txtTime.Text.Trim = "" Then Return
 
         If Not (IsDate(txtTime.Text)) Then
-            strErrorMessage = "入力した時刻が不正です。" & vbCrLf & "修正して下さい"
-            MsgBox(strErrorMessage, MsgBoxStyle.Critical)
+            MsgBox("入力した時刻が不正です。" & vbCrLf & "修正して下さい", MsgBoxStyle.Critical)
             txtTime.SelectAll()
             e.Cancel = True
         End If
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSetDateTime_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim objRegistry As New edtRegistryD
         Dim strPath As String
         Dim strDir As String
@@ -37,11 +35,10 @@ Public Class frmSetDateTime
         If strPath = "" Then strPath = "C:\"
         Me.DriveListBox1.Drive = strPath
 
-        strPath = strDir
-        If strPath = "" Then strPath = "C:\"
+        If strDir = "" Then strDir = "C:\"
         ' The folder is set after the drive because the drive handler resets the folder to the
         ' drive root.
-        Me.DirListBox1.Path = strPath
+        Me.DirListBox1.Path = strDir
         Me.Text = mcst_strProgramName
     End Sub
     Private Sub msub_setDateTimeString()
@@ -81,7 +78,6 @@ Public Class frmSetDateTime
     Private Sub msub_setDateTime()
         Dim i As Integer
         Dim strSplit() As String
-        Dim strFileInfoList As String
 
         ' The target time is parsed once, so every checked file gets the same value.
         Call msub_setDateTimeString()
@@ -96,8 +92,7 @@ Public Class frmSetDateTime
 
         ' The list is rebuilt so the new dates show, and every item comes back checked.
         Call msub_selectFolder()
-        strFileInfoList = "処理が終了しました。"
-        MsgBox(strFileInfoList, MsgBoxStyle.Information)
+        MsgBox("処理が終了しました。", MsgBoxStyle.Information)
     End Sub
 
     Private Sub msub_selectFolder()
@@ -133,7 +128,7 @@ Public Class frmSetDateTime
         End If
     End Sub
 
-    Private Sub cmdActive_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActive.Click
+    Private Sub cmdActive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActive.Click
         Dim i As Integer
         'チェックボックスを全選択
         For i = 0 To Me.CheckedListBox1.Items.Count - 1
