@@ -27,7 +27,6 @@ Public Class clsSorter
     ' ***********************************************************************
     Public Function gfnc_objSortDataTable(ByVal objDataTable As DataTable, _
                                           ByVal strSortKey As String) As DataTable
-        Dim objSortedDataTable As DataTable = Nothing
         ' Setting Sort on DefaultView changes the caller's table, so its default view stays sorted
         ' by this key after the call. A Nothing table fails here, and a key that names no column
         ' of the table throws when assigned.
@@ -37,8 +36,7 @@ Public Class clsSorter
         objDataView.Sort = strSortKey
         ' ToTable copies the rows in view order into a new table, so the caller's rows are not
         ' reordered. An empty key gives the rows in their original order.
-        objSortedDataTable = objDataView.ToTable
-        Return objSortedDataTable
+        Return objDataView.ToTable
     End Function
 
     ' ***********************************************************************
